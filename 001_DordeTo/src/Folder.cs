@@ -1,4 +1,5 @@
 using System;
+using System.Collections;
 using System.Xml;
 using System.IO;
 using DordeTo.TeamingServiceV1;
@@ -21,6 +22,38 @@ namespace DordeTo
 		public string iCalUrl
 		{
 			get { return m_Node.GetAttribute("ical"); }
+		}
+
+		// The files attached to the entries of this folder, one AttachedFile each
+		public IEnumerable GetFolderEntries()
+		{
+			ArrayList files = new ArrayList();
+
+			FolderEntryCollection entries = m_Teaming.Service.folder_getEntries("", Id, 0, -1);
+			if (entries != null && entries.entries != null)
+			{
+				foreach (FolderEntryBrief brief in entries.entries)
+				{
+					FolderEntry fe = m_Teaming.Service.folder_getEntry("", brief.id.Value, true, false);
+					if (fe == null || fe.attachmentsField == null || fe.attachmentsField.attachments == null)
+					{
+						continue;
+					}
+					foreach (Attachment item in fe.attachmentsField.attachments)
+					{
+						AttachedFile af = new AttachedFile();
+						af._FileId = item.id;
+						af._FileName = item.fileName;
+						af._EntryTitle = fe.title;
+						af._Id = fe.id.Value;
+						af._Modified = new Timestamp(item.modification.date.Value, item.modification.principal, item.modification.principal);
+						af._Created = new Timestamp(item.creation.date.Value, item.creation.principal, item.creation.principal);
+						af._URL = item.href;
+						files.Add(af);
+					}
+				}
+			}
+			return files;
 		}
 
 		// Add an entry to this folder

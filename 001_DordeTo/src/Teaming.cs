@@ -13,6 +13,7 @@ using System.Security.Cryptography.X509Certificates;
 
 using Microsoft.Web.Services3.Security.Tokens;
 using Microsoft.Web.Services3.Design;
+using DordeTo.TeamingServiceV1;
           
 namespace DordeTo
 {

@@ -8,11 +8,11 @@ namespace DordeTo.TeamingServiceV1 {
     public partial class TeamingServiceSoapService : Microsoft.Web.Services3.WebServicesClientProtocol {
         
         private void Onprofile_uploadFileAsByteArrayOperationCompleted(object arg) {
-            // The completion is raised only when gc is non-null. Otherwise the result, including
+            // The completion is raised only when its event has a handler. Otherwise the result, including
             // any Error or Cancelled state, is dropped without notice.
-            if ((this.gc != null)) {
+            if ((this.profile_uploadFileAsByteArrayCompleted != null)) {
                 System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
-                this.gc(this, new System.ComponentModel.AsyncCompletedEventArgs(invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
+                this.profile_uploadFileAsByteArrayCompleted(this, new System.ComponentModel.AsyncCompletedEventArgs(invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
             }
         }
         
@@ -55,11 +55,11 @@ namespace DordeTo.TeamingServiceV1 {
         }
         
         private void Onprofile_getFavoritesOperationCompleted(object arg) {
-            if ((this.gd != null)) {
+            if ((this.profile_getFavoritesCompleted != null)) {
                 System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
                 // Results is passed through whole. Reading the typed result from these event args
                 // is only meaningful when Error is null and Cancelled is false.
-                this.gd(this, new profile_getFavoritesCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
+                this.profile_getFavoritesCompleted(this, new profile_getFavoritesCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
             }
         }
         
@@ -93,9 +93,9 @@ namespace DordeTo.TeamingServiceV1 {
         }
         
         private void Onzone_addZoneOperationCompleted(object arg) {
-            if ((this.ge != null)) {
+            if ((this.zone_addZoneCompleted != null)) {
                 System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
-                this.ge(this, new zone_addZoneCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
+                this.zone_addZoneCompleted(this, new zone_addZoneCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
             }
         }
         
@@ -132,9 +132,9 @@ namespace DordeTo.TeamingServiceV1 {
         /// Cancelled and UserState and has no Results.
         /// </summary>
         private void Onzone_modifyZoneOperationCompleted(object arg) {
-            if ((this.gf != null)) {
+            if ((this.zone_modifyZoneCompleted != null)) {
                 System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
-                this.gf(this, new System.ComponentModel.AsyncCompletedEventArgs(invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
+                this.zone_modifyZoneCompleted(this, new System.ComponentModel.AsyncCompletedEventArgs(invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
             }
         }
         
@@ -159,9 +159,9 @@ namespace DordeTo.TeamingServiceV1 {
         }
         
         private void Onzone_deleteZoneOperationCompleted(object arg) {
-            if ((this.gg != null)) {
+            if ((this.zone_deleteZoneCompleted != null)) {
                 System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
-                this.gg(this, new System.ComponentModel.AsyncCompletedEventArgs(invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
+                this.zone_deleteZoneCompleted(this, new System.ComponentModel.AsyncCompletedEventArgs(invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
             }
         }
         
@@ -191,9 +191,9 @@ namespace DordeTo.TeamingServiceV1 {
         }
         
         private void Onadmin_getApplicationScopedTokenOperationCompleted(object arg) {
-            if ((this.gh != null)) {
+            if ((this.admin_getApplicationScopedTokenCompleted != null)) {
                 System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
-                this.gh(this, new admin_getApplicationScopedTokenCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
+                this.admin_getApplicationScopedTokenCompleted(this, new admin_getApplicationScopedTokenCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
             }
         }
         
@@ -218,9 +218,9 @@ namespace DordeTo.TeamingServiceV1 {
         }
         
         private void Onadmin_destroyApplicationScopedTokenOperationCompleted(object arg) {
-            if ((this.gi != null)) {
+            if ((this.admin_destroyApplicationScopedTokenCompleted != null)) {
                 System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
-                this.gi(this, new System.ComponentModel.AsyncCompletedEventArgs(invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
+                this.admin_destroyApplicationScopedTokenCompleted(this, new System.ComponentModel.AsyncCompletedEventArgs(invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
             }
         }
         
@@ -247,9 +247,9 @@ namespace DordeTo.TeamingServiceV1 {
         }
         
         private void Onadmin_getCurrentServerTimeOperationCompleted(object arg) {
-            if ((this.gj != null)) {
+            if ((this.admin_getCurrentServerTimeCompleted != null)) {
                 System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
-                this.gj(this, new admin_getCurrentServerTimeCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
+                this.admin_getCurrentServerTimeCompleted(this, new admin_getCurrentServerTimeCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
             }
         }
         
@@ -275,9 +275,9 @@ namespace DordeTo.TeamingServiceV1 {
         }
         
         private void Onadmin_getReleaseInfoOperationCompleted(object arg) {
-            if ((this.gk != null)) {
+            if ((this.admin_getReleaseInfoCompleted != null)) {
                 System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
-                this.gk(this, new admin_getReleaseInfoCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
+                this.admin_getReleaseInfoCompleted(this, new admin_getReleaseInfoCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
             }
         }
 

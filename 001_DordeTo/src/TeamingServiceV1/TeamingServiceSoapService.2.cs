@@ -10,10 +10,6 @@ namespace DordeTo.TeamingServiceV1 {
     
     
     /// <remarks/>
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.4927")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [System.Web.Services.WebServiceBindingAttribute(Name="TeamingServiceSoapBinding", Namespace="http://ws.remoting.teaming.kablink.org/v1")]
     [System.Xml.Serialization.SoapIncludeAttribute(typeof(FunctionMembership))]
     [System.Xml.Serialization.SoapIncludeAttribute(typeof(Field))]
     [System.Xml.Serialization.SoapIncludeAttribute(typeof(TrashBrief))]

@@ -5,10 +5,6 @@ using System.Web.Services.Protocols;
 using System.Xml.Serialization;
 
 namespace DordeTo.TeamingServiceV1 {
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.4927")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [System.Web.Services.WebServiceBindingAttribute(Name="TeamingServiceSoapBinding", Namespace="http://ws.remoting.teaming.kablink.org/v1")]
     [System.Xml.Serialization.SoapIncludeAttribute(typeof(Attachment))]
     [System.Xml.Serialization.SoapIncludeAttribute(typeof(PrincipalBrief))]
     [System.Xml.Serialization.SoapIncludeAttribute(typeof(TemplateBrief))]
