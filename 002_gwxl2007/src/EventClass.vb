@@ -5,7 +5,7 @@ Imports System.IO
 Imports System.Threading
 Imports System.Windows.Forms
 
-Public Class EventClass
+Public Class AppEventClass
 
 #Region "Event Class Member Variables"
 
