@@ -8,6 +8,20 @@ XUNIT="$NUGET/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 
 dotnet build 001_DordeTo/tests/DordeTo.Tests.csproj -nologo -v q
 dotnet build 002_gwxl2007/tests/gwxl2007.Tests.vbproj -nologo -v q
+dotnet build stubs/Servers/Servers.csproj -nologo -v q
+
+# The stand-in servers, on free loopback ports, stopped when this script ends.
+free_port() { python3 -c 'import socket; s = socket.socket(); s.bind(("127.0.0.1", 0)); print(s.getsockname()[1])'; }
+wait_port() { for _ in $(seq 100); do (echo > /dev/tcp/127.0.0.1/$1) 2>/dev/null && return; sleep 0.2; done; echo "no server on $1"; exit 1; }
+SERVERS=stubs/Servers/bin/Debug/net10.0/Servers.dll
+TEAMING_PORT=$(free_port)
+dotnet $SERVERS --teaming-port $TEAMING_PORT --page-size 5 & PIDS="$!"
+NO_LIBRARY_PORT=$(free_port)
+dotnet $SERVERS --teaming-port $NO_LIBRARY_PORT --teaming-data 001_DordeTo/tests/teaming-no-library.json & PIDS="$PIDS $!"
+trap 'kill $PIDS 2>/dev/null' EXIT
+wait_port $TEAMING_PORT; wait_port $NO_LIBRARY_PORT
+export TEAMING_URL=http://127.0.0.1:$TEAMING_PORT
+export TEAMING_NO_LIBRARY_URL=http://127.0.0.1:$NO_LIBRARY_PORT
 
 xvfb-run -a mono "$XUNIT" \
     001_DordeTo/tests/bin/Debug/net48/DordeTo.Tests.dll \

@@ -1,0 +1,32 @@
+// Stand-in servers for the services DordeTo talks to, which can't be had here: a Teaming SOAP web
+// service (TeamingServer.cs) and a DimDim conferencing server (DimDimServer.cs). Each keeps real
+// state, seeded from the data files beside this one.
+//   dotnet Servers.dll --teaming-port 8080 [--page-size 50] [--teaming-data file.json] [--dimdim-port 8443]
+using System.Text.Json;
+
+Dictionary<string, string> options = new();
+for (int i = 0; i + 1 < args.Length; i += 2)
+{
+    options[args[i].TrimStart('-')] = args[i + 1];
+}
+string dataDir = AppContext.BaseDirectory;
+
+WebApplicationBuilder builder = WebApplication.CreateBuilder();
+builder.Logging.ClearProviders();
+builder.WebHost.ConfigureKestrel(kestrel =>
+{
+    if (options.TryGetValue("teaming-port", out string teamingPort))
+    {
+        kestrel.Listen(System.Net.IPAddress.Loopback, int.Parse(teamingPort));
+    }
+});
+WebApplication app = builder.Build();
+
+if (options.ContainsKey("teaming-port"))
+{
+    TeamingServer teaming = new(JsonDocument.Parse(File.ReadAllText(options.GetValueOrDefault("teaming-data", Path.Combine(dataDir, "teaming-data.json")))).RootElement,
+        int.Parse(options.GetValueOrDefault("page-size", "50")));
+    app.MapPost("/ssf/ws/TeamingServiceV1", teaming.Handle);
+}
+
+app.Run();
