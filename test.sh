@@ -18,8 +18,14 @@ TEAMING_PORT=$(free_port)
 dotnet $SERVERS --teaming-port $TEAMING_PORT --page-size 5 & PIDS="$!"
 NO_LIBRARY_PORT=$(free_port)
 dotnet $SERVERS --teaming-port $NO_LIBRARY_PORT --teaming-data 001_DordeTo/tests/teaming-no-library.json & PIDS="$PIDS $!"
+DIMDIM_PORT=$(free_port)
+DIMDIM_CERT=$(mktemp --suffix=.pem)
+dotnet $SERVERS --dimdim-port $DIMDIM_PORT --dimdim-cert $DIMDIM_CERT & PIDS="$PIDS $!"
 trap 'kill $PIDS 2>/dev/null' EXIT
-wait_port $TEAMING_PORT; wait_port $NO_LIBRARY_PORT
+wait_port $TEAMING_PORT; wait_port $NO_LIBRARY_PORT; wait_port $DIMDIM_PORT
+# Mono trusts the DimDim stand-in's certificate as it would a real server's.
+cert-sync --user $DIMDIM_CERT > /dev/null
+export DIMDIM_PORT
 export TEAMING_URL=http://127.0.0.1:$TEAMING_PORT
 export TEAMING_NO_LIBRARY_URL=http://127.0.0.1:$NO_LIBRARY_PORT
 

@@ -1,5 +1,6 @@
 // Calls the DordeTo library as its COM client would and prints what comes back.
 //   mono Example.exe teaming <url> <user> <password> <file to upload>
+//   mono Example.exe dimdim <host> <port> <account> <password>
 using System;
 using System.IO;
 using DordeTo;
@@ -12,7 +13,11 @@ class Program
         {
             return RunTeaming(args[1], args[2], args[3], args[4]);
         }
-        Console.Error.WriteLine("usage: Example.exe teaming <url> <user> <password> <file>");
+        if (args.Length >= 5 && args[0] == "dimdim")
+        {
+            return RunDimDim(args[1], int.Parse(args[2]), args[3], args[4]);
+        }
+        Console.Error.WriteLine("usage: Example.exe teaming <url> <user> <password> <file> | dimdim <host> <port> <account> <password>");
         return 2;
     }
 
@@ -65,6 +70,48 @@ class Program
         {
             Console.WriteLine("Favorite: {0} {1}", favorite.Id, favorite.Title);
         }
+        return 0;
+    }
+
+    static int RunDimDim(string host, int port, string account, string password)
+    {
+        DimDim dimdim = new DimDim(host, port);
+        uint ret = dimdim.Login(account, password, null);
+        Console.WriteLine("Login {0}: {1}", dimdim.Url, ret);
+        if (ret != DimDim.SUCCESS)
+        {
+            return 1;
+        }
+        string rooms = dimdim.GetRoomList();
+        Console.WriteLine("Rooms: {0}", rooms);
+        string room = rooms.Split(',')[0];
+        IMeetingInfo defaults = dimdim.GetMeetingDefaults(room);
+        Console.WriteLine("Defaults of {0}: {1} minutes, at most {2}, {3}", defaults.RoomName, defaults.MeetingLenMinutes, defaults.MaxParticipants, defaults.AudioVideo);
+
+        IMeetingSession session = dimdim.Start(room);
+        Console.WriteLine("Started: {0} phone {1} / {2}, codes {3} {4}", session.JoinUrl, session.Phone, session.TollFree, session.AttendeePassCode, session.ModeratorPassCode);
+        Console.WriteLine("Guest: {0}", dimdim.Join(dimdim.Group, account, room, "Guest").JoinUrl);
+
+        defaults.MeetingName = "Weekly review";
+        defaults.Start = DateTime.Today.AddDays(1).AddHours(15);
+        defaults.EndRecurrence = defaults.Start.AddDays(28);
+        defaults.Recurrance = MeetingRecurrance.Weekly;
+        IMeetingInfo scheduled = dimdim.ScheduleMeeting(defaults);
+        Console.WriteLine("Scheduled {0}: {1} at {2}", scheduled.ScheduleId, scheduled.MeetingName, scheduled.Start);
+        scheduled.Agenda = "Numbers";
+        Console.WriteLine("Edited: {0}", dimdim.EditMeeting(scheduled).Agenda);
+        Console.WriteLine("Read back: {0}", dimdim.GetMeeting(room, scheduled.ScheduleId).MeetingName);
+        Console.WriteLine("Started: {0}", dimdim.StartMeeting(room, scheduled.ScheduleId).ScheduleId);
+        dimdim.DeleteMeeting(room, scheduled.ScheduleId);
+        try
+        {
+            dimdim.GetMeeting(room, scheduled.ScheduleId);
+        }
+        catch (DimDimException refused)
+        {
+            Console.WriteLine("Deleted: {0}", refused.Reason);
+        }
+        dimdim.Logout();
         return 0;
     }
 }

@@ -1,7 +1,8 @@
 // Stand-in servers for the services DordeTo talks to, which can't be had here: a Teaming SOAP web
 // service (TeamingServer.cs) and a DimDim conferencing server (DimDimServer.cs). Each keeps real
 // state, seeded from the data files beside this one.
-//   dotnet Servers.dll --teaming-port 8080 [--page-size 50] [--teaming-data file.json] [--dimdim-port 8443]
+//   dotnet Servers.dll --teaming-port 8080 [--page-size 50] [--teaming-data file.json] [--dimdim-port 8443 --dimdim-cert cert.pem]
+using System.Security.Cryptography.X509Certificates;
 using System.Text.Json;
 
 Dictionary<string, string> options = new();
@@ -13,8 +14,14 @@ string dataDir = AppContext.BaseDirectory;
 
 WebApplicationBuilder builder = WebApplication.CreateBuilder();
 builder.Logging.ClearProviders();
+X509Certificate2 certificate = options.TryGetValue("dimdim-port", out string dimdimPort)
+    ? DimDimServer.MakeCertificate(options.GetValueOrDefault("dimdim-cert", Path.Combine(dataDir, "dimdim-cert.pem"))) : null;
 builder.WebHost.ConfigureKestrel(kestrel =>
 {
+    if (certificate != null)
+    {
+        kestrel.ListenLocalhost(int.Parse(dimdimPort), listen => listen.UseHttps(certificate));
+    }
     if (options.TryGetValue("teaming-port", out string teamingPort))
     {
         kestrel.Listen(System.Net.IPAddress.Loopback, int.Parse(teamingPort));
@@ -27,6 +34,11 @@ if (options.ContainsKey("teaming-port"))
     TeamingServer teaming = new(JsonDocument.Parse(File.ReadAllText(options.GetValueOrDefault("teaming-data", Path.Combine(dataDir, "teaming-data.json")))).RootElement,
         int.Parse(options.GetValueOrDefault("page-size", "50")));
     app.MapPost("/ssf/ws/TeamingServiceV1", teaming.Handle);
+}
+
+if (certificate != null)
+{
+    new DimDimServer(JsonDocument.Parse(File.ReadAllText(Path.Combine(dataDir, "dimdim-data.json"))).RootElement, "https://localhost:" + dimdimPort).Map(app);
 }
 
 app.Run();
