@@ -6,6 +6,9 @@ export MONO_IOMAP=all
 NUGET="${NUGET_PACKAGES:-$HOME/.nuget/packages}"
 XUNIT="$NUGET/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 
+mkdir -p stubs/GroupWise/bin
+gcc -shared -fPIC -Wall -o stubs/GroupWise/bin/libgwstandin.so stubs/GroupWise/gwodm132.c stubs/GroupWise/kernel32.c
+export LD_LIBRARY_PATH="$PWD/stubs/GroupWise/bin${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 dotnet build 001_DordeTo/tests/DordeTo.Tests.csproj -nologo -v q
 dotnet build 002_gwxl2007/tests/gwxl2007.Tests.vbproj -nologo -v q
 dotnet build stubs/Servers/Servers.csproj -nologo -v q
