@@ -1,0 +1,150 @@
+Imports System.IO
+Imports gwxl2007
+Imports Microsoft.Office.Interop
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class AddInJobTests
+
+    Private Shared Function Loaded(ParamArray titles As String()) As AddInHost
+        Dim host As New AddInHost()
+        For i As Integer = 0 To titles.Length - 1
+            host.AddDocument(i + 1, titles(i))
+        Next
+        Return host
+    End Function
+
+    <Fact>
+    Public Sub StartupOpensThePendingDocumentAndBindsTheHotKeys()
+        Dim host As AddInHost = Loaded("Budget")
+        Environment.SetEnvironmentVariable("GW_PENDING_DOC", "1")
+        host.Load()
+        Assert.Equal("1: Budget (version 1)", host.App.ActiveWorkbook.Windows(1).Caption)
+        Assert.Equal(AddInHost.Id(1), GetDocumentId(host.App.ActiveWorkbook))
+        Assert.Equal("CallGWIntOpen", host.App.KeyBindings("^o"))
+        Assert.Equal("CallGWIntExit", host.App.KeyBindings("%{F4}"))
+        Assert.False(host.App.KeyBindings.ContainsKey("^s"))
+    End Sub
+
+    <Fact>
+    Public Sub OpenOpensTheSelectedDocumentOrExcelsDialog()
+        Dim host As AddInHost = Loaded("Budget", "Plan")
+        host.Load()
+        host.App.ClickControl("FileOpen")
+        Assert.Equal(0, host.App.Workbooks.Count)
+
+        Environment.SetEnvironmentVariable("GW_SELECT", "1")
+        host.App.ClickControl("FileOpen")
+        Assert.False(host.App.ActiveWorkbook.ReadOnly)
+        Environment.SetEnvironmentVariable("GW_SELECT", "2 view")
+        Assert.True(host.Connect.GWKeyOpen())
+        Assert.True(host.App.ActiveWorkbook.ReadOnly)
+        Assert.Equal("2: Plan (version 1)", host.App.ActiveWorkbook.Windows(1).Caption)
+        Assert.Equal(2, host.App.Workbooks.Count)
+
+        Environment.SetEnvironmentVariable("GW_SELECT", "appselect")
+        host.App.ClickControl("FileOpen")
+        Assert.Equal({Excel.XlBuiltInDialog.xlDialogOpen}, host.App.ShownDialogs.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SaveStoresANewVersionOrANewDocument()
+        Dim host As AddInHost = Loaded("Budget")
+        Environment.SetEnvironmentVariable("GW_SELECT", "1")
+        host.Load()
+        host.App.ClickControl("FileOpen")
+        host.App.EditCell("B2", "7")
+        Assert.True(GetIsDirty(AddInHost.Id(1)))
+        host.App.ClickControl("FileSave")
+        Assert.False(GetIsDirty(AddInHost.Id(1)))
+        Assert.Contains("B2" & vbTab & "7", File.ReadAllText(Path.Combine(host.Store, "1.v2.xlsx")))
+
+        Environment.SetEnvironmentVariable("GW_SAVEAS_TITLE", "Fresh")
+        host.App.Workbooks.Add()
+        host.App.ClickControl("FileSave")
+        Dim fresh As String = GetDocumentId(host.App.ActiveWorkbook)
+        Assert.NotEqual("", fresh)
+        Assert.Equal(host.Store, host.App.ActiveWorkbook.Path)
+        Assert.EndsWith(": Fresh (version 0)", host.App.ActiveWorkbook.Windows(1).Caption)
+    End Sub
+
+    <Fact>
+    Public Sub ClosePromptsForUnsavedChangesAndClosesTheDocument()
+        Dim host As AddInHost = Loaded("Budget")
+        Environment.SetEnvironmentVariable("GW_SELECT", "1")
+        host.Load()
+        host.App.ClickControl("FileOpen")
+        host.App.EditCell("C3", "x")
+        host.Answer("Cancel")
+        host.App.ClickControl("FileClose")
+        Assert.Equal(1, host.App.Workbooks.Count)
+
+        host.Answer("No")
+        host.App.ClickControl("FileClose")
+        Assert.Equal(0, host.App.Workbooks.Count)
+        Assert.False(File.Exists(Path.Combine(host.Store, "1.lock")))
+        Assert.DoesNotContain("C3", File.ReadAllText(Path.Combine(host.Store, "1.xlsx")))
+
+        host.App.ClickControl("FileOpen")
+        host.App.EditCell("C3", "y")
+        host.Answer("Yes")
+        host.App.ClickControl("FileClose")
+        Assert.Equal(0, host.App.Workbooks.Count)
+        Assert.Contains("C3" & vbTab & "y", File.ReadAllText(Path.Combine(host.Store, "1.xlsx")))
+    End Sub
+
+    <Fact>
+    Public Sub ExitClosesEveryWorkbookAndQuitsUnlessCancelled()
+        Dim host As AddInHost = Loaded("Budget", "Plan")
+        host.Load()
+        For Each number As String In {"1", "2"}
+            Environment.SetEnvironmentVariable("GW_SELECT", number)
+            host.App.ClickControl("FileOpen")
+        Next
+        host.App.EditCell("A1", "changed")
+        host.Answer("Cancel")
+        Assert.True(host.Connect.GWKeyExit())
+        Assert.False(host.App.HasQuit)
+        Assert.Equal(1, host.App.Workbooks.Count)
+
+        host.Answer("No")
+        host.App.ClickControl("FileExit")
+        Assert.True(host.App.HasQuit)
+        Assert.Equal(0, host.App.Workbooks.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ExcelsOwnSaveAndCloseGoThroughTheAddIn()
+        Dim host As AddInHost = Loaded("Budget")
+        Environment.SetEnvironmentVariable("GW_SELECT", "1")
+        host.Load()
+        host.App.ClickControl("FileOpen")
+        host.App.EditCell("D4", "9")
+        host.App.ActiveWorkbook.Save()
+        Assert.True(File.Exists(Path.Combine(host.Store, "1.v2.xlsx")))
+        Assert.False(GetIsDirty(AddInHost.Id(1)))
+        host.App.ActiveWorkbook.Close()
+        Assert.Equal(0, host.App.Workbooks.Count)
+        Assert.False(File.Exists(Path.Combine(host.Store, "1.lock")))
+    End Sub
+
+    <Fact>
+    Public Sub WithIntegrationOffEveryCommandIsExcelsOwn()
+        Dim host As AddInHost = Loaded("Budget")
+        Environment.SetEnvironmentVariable("GW_INTEGRATION", "OFF")
+        Environment.SetEnvironmentVariable("GW_SELECT", "1")
+        host.Load()
+        Assert.False(host.Connect.GWKeyOpen())
+        host.App.ClickControl("FileOpen")
+        host.App.ClickControl("FileSaveAsExcelXlsb")
+        Assert.Equal({Excel.XlBuiltInDialog.xlDialogOpen, Excel.XlBuiltInDialog.xlDialogSaveAs}, host.App.ShownDialogs.ToArray())
+        host.App.Workbooks.Open(Path.Combine(host.Store, "1.xlsx"))
+        host.App.EditCell("A1", "2")
+        host.App.ClickControl("FileSave")
+        Assert.Contains("A1" & vbTab & "2", File.ReadAllText(Path.Combine(host.Store, "1.xlsx")))
+        host.App.ClickControl("FileExit")
+        Assert.True(host.App.HasQuit)
+    End Sub
+
+End Class
