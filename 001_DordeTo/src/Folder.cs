@@ -41,19 +41,28 @@ namespace DordeTo
 					}
 					foreach (Attachment item in fe.attachmentsField.attachments)
 					{
-						AttachedFile af = new AttachedFile();
-						af._FileId = item.id;
-						af._FileName = item.fileName;
+						AttachedFile af = NewAttachedFile(item, fe.id.Value);
 						af._EntryTitle = fe.title;
-						af._Id = fe.id.Value;
-						af._Modified = new Timestamp(item.modification.date.Value, item.modification.principal, item.modification.principal);
-						af._Created = new Timestamp(item.creation.date.Value, item.creation.principal, item.creation.principal);
-						af._URL = item.href;
 						files.Add(af);
 					}
 				}
 			}
 			return files;
+		}
+
+		// The AttachedFile for one attachment of the entry with the given id
+		private static AttachedFile NewAttachedFile(Attachment item, long entryId)
+		{
+			AttachedFile af = new AttachedFile();
+			af._FileId = item.id;
+			af._FileName = item.fileName;
+			af._Id = entryId;
+			// The principal from each modification or creation record is passed
+			// for both principal arguments of Timestamp.
+			af._Modified = new Timestamp(item.modification.date.Value, item.modification.principal, item.modification.principal);
+			af._Created = new Timestamp(item.creation.date.Value, item.creation.principal, item.creation.principal);
+			af._URL = item.href;
+			return af;
 		}
 
 		// Add an entry to this folder
@@ -312,15 +321,7 @@ namespace DordeTo
 
 						if (item != null)
 						{
-							af = new AttachedFile();
-							af._FileId = item.id;
-							af._FileName = item.fileName;
-							af._Id = rslt;
-							// The principal from each modification or creation record is passed
-							// for both principal arguments of Timestamp.
-							af._Modified = new Timestamp(item.modification.date.Value, item.modification.principal, item.modification.principal);
-							af._Created = new Timestamp(item.creation.date.Value, item.creation.principal, item.creation.principal);
-							af._URL = item.href;
+							af = NewAttachedFile(item, rslt);
 						}
 					}
 				}

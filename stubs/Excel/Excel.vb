@@ -79,12 +79,6 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property FullName As String
-            Get
-                Return m_FullName
-            End Get
-        End Property
-
         Public ReadOnly Property BuiltinDocumentProperties(ByVal name As String) As DocumentProperty
             Get
                 If name <> "Category" Then Throw New ArgumentException("No such property: " & name)

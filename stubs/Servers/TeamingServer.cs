@@ -166,7 +166,7 @@ class TeamingServer
             case "template_addBinder":
                 return AddBinder(a.Long("parentBinderId"), a.Long("binderConfigId"), a.Str("title"));
             case "folder_addEntry":
-                return AddEntry(a.Resolve(a["entry"]), a, user);
+                return AddEntry(a["entry"], a, user);
             case "folder_addEntryAsMime":
                 return AddMimeEntry(FindBinder(a.Long("binderId")), a.Bytes("mimeData"), user);
             case "folder_uploadFileAsByteArray":
