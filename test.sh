@@ -7,7 +7,7 @@ NUGET="${NUGET_PACKAGES:-$HOME/.nuget/packages}"
 XUNIT="$NUGET/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 
 mkdir -p stubs/GroupWise/bin
-gcc -shared -fPIC -Wall -o stubs/GroupWise/bin/libgwstandin.so stubs/GroupWise/gwodm132.c stubs/GroupWise/kernel32.c
+gcc -shared -fPIC -Wall -o stubs/GroupWise/bin/libgwstandin.so stubs/GroupWise/*.c
 export LD_LIBRARY_PATH="$PWD/stubs/GroupWise/bin${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 dotnet build 001_DordeTo/tests/DordeTo.Tests.csproj -nologo -v q
 dotnet build 002_gwxl2007/tests/gwxl2007.Tests.vbproj -nologo -v q
@@ -24,13 +24,27 @@ dotnet $SERVERS --teaming-port $NO_LIBRARY_PORT --teaming-data 001_DordeTo/tests
 DIMDIM_PORT=$(free_port)
 DIMDIM_CERT=$(mktemp --suffix=.pem)
 dotnet $SERVERS --dimdim-port $DIMDIM_PORT --dimdim-cert $DIMDIM_CERT & PIDS="$PIDS $!"
+# Teaming behind the iChain and NAM sign-in fronts, and over https with a certificate no one trusts.
+ICHAIN_PORT=$(free_port)
+dotnet $SERVERS --teaming-port $ICHAIN_PORT --front ichain & PIDS="$PIDS $!"
+NAM_PORT=$(free_port)
+dotnet $SERVERS --teaming-port $NAM_PORT --front nam & PIDS="$PIDS $!"
+HTTPS_PORT=$(free_port)
+export TEAMING_HTTPS_CERT=$(mktemp --suffix=.pem)
+dotnet $SERVERS --teaming-port $HTTPS_PORT --teaming-cert $TEAMING_HTTPS_CERT & PIDS="$PIDS $!"
 trap 'kill $PIDS 2>/dev/null' EXIT
-wait_port $TEAMING_PORT; wait_port $NO_LIBRARY_PORT; wait_port $DIMDIM_PORT
+for port in $TEAMING_PORT $NO_LIBRARY_PORT $DIMDIM_PORT $ICHAIN_PORT $NAM_PORT $HTTPS_PORT; do wait_port $port; done
 # Mono trusts the DimDim stand-in's certificate as it would a real server's.
 cert-sync --user $DIMDIM_CERT > /dev/null
 export DIMDIM_PORT
 export TEAMING_URL=http://127.0.0.1:$TEAMING_PORT
 export TEAMING_NO_LIBRARY_URL=http://127.0.0.1:$NO_LIBRARY_PORT
+export TEAMING_ICHAIN_URL=http://127.0.0.1:$ICHAIN_PORT
+export TEAMING_NAM_URL=http://127.0.0.1:$NAM_PORT
+export TEAMING_HTTPS_URL=https://127.0.0.1:$HTTPS_PORT
+# The stand-ins of wininet's cookie store and of the GroupWise client's accepted certificates.
+export WININET_COOKIES=$(mktemp)
+export GW_ACCEPTED_CERTS=$(mktemp -d)
 
 xvfb-run -a mono "$XUNIT" \
     001_DordeTo/tests/bin/Debug/net48/DordeTo.Tests.dll \

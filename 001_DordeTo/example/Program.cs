@@ -1,5 +1,6 @@
 // Calls the DordeTo library as its COM client would and prints what comes back.
 //   mono Example.exe teaming <url> <user> <password> <file to upload>
+//     (the url may be a Teaming server behind a sign-in front; its cookies go to the file WININET_COOKIES)
 //   mono Example.exe dimdim <host> <port> <account> <password>
 using System;
 using System.IO;
@@ -30,6 +31,7 @@ class Program
         {
             return 1;
         }
+        Console.WriteLine("Signed in {0}; cookies {1}", teaming.IsDirectAuth ? "directly" : "through a front", teaming.GetCookies());
 
         ITreeEntry root = teaming.RootEntry;
         Console.WriteLine("Root: {0} {1}", root.Id, root.Title);

@@ -36,10 +36,10 @@ class DimDimServer
 
     // A certificate for localhost and 127.0.0.1, signed by itself; its PEM is written to pemPath so
     // that clients can be made to trust it.
-    public static X509Certificate2 MakeCertificate(string pemPath)
+    public static X509Certificate2 MakeCertificate(string pemPath, string owner)
     {
         using RSA rsa = RSA.Create(2048);
-        CertificateRequest request = new("CN=localhost, O=DimDim stand-in " + Guid.NewGuid().ToString("N"), rsa, HashAlgorithmName.SHA256, RSASignaturePadding.Pkcs1);
+        CertificateRequest request = new("CN=localhost, O=" + owner + " " + Guid.NewGuid().ToString("N"), rsa, HashAlgorithmName.SHA256, RSASignaturePadding.Pkcs1);
         SubjectAlternativeNameBuilder names = new();
         names.AddDnsName("localhost");
         names.AddIpAddress(IPAddress.Loopback);

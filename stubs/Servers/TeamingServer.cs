@@ -120,6 +120,19 @@ class TeamingServer
         await context.Response.WriteAsync(envelope.ToString(SaveOptions.DisableFormatting));
     }
 
+    public bool KnownUser(string name, string password) => m_Users.Any(u => u.Name == name && u.Password == password);
+
+    // The site's portal sign-in form: a known user gets the site's session cookie, anyone else the form again.
+    public async Task PortalLogin(HttpContext context)
+    {
+        IFormCollection form = await context.Request.ReadFormAsync();
+        if (KnownUser(form["j_username"], form["j_password"]))
+        {
+            context.Response.Cookies.Append("JSESSIONID", Guid.NewGuid().ToString("N"), new CookieOptions { Path = "/ssf" });
+        }
+        await context.Response.WriteAsync("<html><body>portal</body></html>");
+    }
+
     User Authenticate(XElement header)
     {
         XElement token = header?.Element(Wsse + "Security")?.Element(Wsse + "UsernameToken");
