@@ -17,21 +17,19 @@ dotnet build stubs/Servers/Servers.csproj -nologo -v q
 free_port() { python3 -c 'import socket; s = socket.socket(); s.bind(("127.0.0.1", 0)); print(s.getsockname()[1])'; }
 wait_port() { for _ in $(seq 100); do (echo > /dev/tcp/127.0.0.1/$1) 2>/dev/null && return; sleep 0.2; done; echo "no server on $1"; exit 1; }
 SERVERS=stubs/Servers/bin/Debug/net10.0/Servers.dll
-TEAMING_PORT=$(free_port)
-dotnet $SERVERS --teaming-port $TEAMING_PORT --page-size 5 & PIDS="$!"
-NO_LIBRARY_PORT=$(free_port)
-dotnet $SERVERS --teaming-port $NO_LIBRARY_PORT --teaming-data 001_DordeTo/tests/teaming-no-library.json & PIDS="$PIDS $!"
-DIMDIM_PORT=$(free_port)
+# Starts a server with its port option (the second argument) on a free port, kept in the variable
+# named first.
+PIDS=""
+serve() { local port; port=$(free_port); printf -v "$1" %s "$port"; dotnet $SERVERS "$2" "$port" "${@:3}" & PIDS="$PIDS $!"; }
+serve TEAMING_PORT --teaming-port --page-size 5
+serve NO_LIBRARY_PORT --teaming-port --teaming-data 001_DordeTo/tests/teaming-no-library.json
 DIMDIM_CERT=$(mktemp --suffix=.pem)
-dotnet $SERVERS --dimdim-port $DIMDIM_PORT --dimdim-cert $DIMDIM_CERT & PIDS="$PIDS $!"
+serve DIMDIM_PORT --dimdim-port --dimdim-cert $DIMDIM_CERT
 # Teaming behind the iChain and NAM sign-in fronts, and over https with a certificate no one trusts.
-ICHAIN_PORT=$(free_port)
-dotnet $SERVERS --teaming-port $ICHAIN_PORT --front ichain & PIDS="$PIDS $!"
-NAM_PORT=$(free_port)
-dotnet $SERVERS --teaming-port $NAM_PORT --front nam & PIDS="$PIDS $!"
-HTTPS_PORT=$(free_port)
+serve ICHAIN_PORT --teaming-port --front ichain
+serve NAM_PORT --teaming-port --front nam
 export TEAMING_HTTPS_CERT=$(mktemp --suffix=.pem)
-dotnet $SERVERS --teaming-port $HTTPS_PORT --teaming-cert $TEAMING_HTTPS_CERT & PIDS="$PIDS $!"
+serve HTTPS_PORT --teaming-port --teaming-cert $TEAMING_HTTPS_CERT
 trap 'kill $PIDS 2>/dev/null' EXIT
 for port in $TEAMING_PORT $NO_LIBRARY_PORT $DIMDIM_PORT $ICHAIN_PORT $NAM_PORT $HTTPS_PORT; do wait_port $port; done
 # Mono trusts the DimDim stand-in's certificate as it would a real server's.

@@ -15,6 +15,15 @@ Public Class AddInJobTests
         Return host
     End Function
 
+    ' The add-in loaded, with the store's document 1, Budget, opened through it.
+    Private Shared Function BudgetOpened() As AddInHost
+        Dim host As AddInHost = Loaded("Budget")
+        Environment.SetEnvironmentVariable("GW_SELECT", "1")
+        host.Load()
+        host.App.ClickControl("FileOpen")
+        Return host
+    End Function
+
     <Fact>
     Public Sub StartupOpensThePendingDocumentAndBindsTheHotKeys()
         Dim host As AddInHost = Loaded("Budget")
@@ -50,10 +59,7 @@ Public Class AddInJobTests
 
     <Fact>
     Public Sub SaveStoresANewVersionOrANewDocument()
-        Dim host As AddInHost = Loaded("Budget")
-        Environment.SetEnvironmentVariable("GW_SELECT", "1")
-        host.Load()
-        host.App.ClickControl("FileOpen")
+        Dim host As AddInHost = BudgetOpened()
         host.App.EditCell("B2", "7")
         Assert.True(GetIsDirty(AddInHost.Id(1)))
         host.App.ClickControl("FileSave")
@@ -71,10 +77,7 @@ Public Class AddInJobTests
 
     <Fact>
     Public Sub ClosePromptsForUnsavedChangesAndClosesTheDocument()
-        Dim host As AddInHost = Loaded("Budget")
-        Environment.SetEnvironmentVariable("GW_SELECT", "1")
-        host.Load()
-        host.App.ClickControl("FileOpen")
+        Dim host As AddInHost = BudgetOpened()
         host.App.EditCell("C3", "x")
         host.Answer("Cancel")
         host.App.ClickControl("FileClose")
@@ -116,10 +119,7 @@ Public Class AddInJobTests
 
     <Fact>
     Public Sub ExcelsOwnSaveAndCloseGoThroughTheAddIn()
-        Dim host As AddInHost = Loaded("Budget")
-        Environment.SetEnvironmentVariable("GW_SELECT", "1")
-        host.Load()
-        host.App.ClickControl("FileOpen")
+        Dim host As AddInHost = BudgetOpened()
         host.App.EditCell("D4", "9")
         host.App.ActiveWorkbook.Save()
         Assert.True(File.Exists(Path.Combine(host.Store, "1.v2.xlsx")))

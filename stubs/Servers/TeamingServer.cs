@@ -120,7 +120,9 @@ class TeamingServer
         await context.Response.WriteAsync(envelope.ToString(SaveOptions.DisableFormatting));
     }
 
-    public bool KnownUser(string name, string password) => m_Users.Any(u => u.Name == name && u.Password == password);
+    public bool KnownUser(string name, string password) => FindUser(name, password) != null;
+
+    User FindUser(string name, string password) => m_Users.FirstOrDefault(u => u.Name == name && u.Password == password);
 
     // The site's portal sign-in form: a known user gets the site's session cookie, anyone else the form again.
     public async Task PortalLogin(HttpContext context)
@@ -138,7 +140,7 @@ class TeamingServer
         XElement token = header?.Element(Wsse + "Security")?.Element(Wsse + "UsernameToken");
         string name = token?.Element(Wsse + "Username")?.Value;
         string password = token?.Element(Wsse + "Password")?.Value;
-        User user = m_Users.FirstOrDefault(u => u.Name == name && u.Password == password);
+        User user = FindUser(name, password);
         if (user == null)
         {
             throw new SoapFault("WSDoAllReceiver: security processing failed; nested exception is: org.apache.ws.security.WSSecurityException: The security token could not be authenticated or authorized");
