@@ -1,7 +1,7 @@
 // Calls the DordeTo library as its COM client would and prints what comes back.
 //   mono Example.exe teaming <url> <user> <password> <file to upload>
 //     (the url may be a Teaming server behind a sign-in front; its cookies go to the file WININET_COOKIES)
-//   mono Example.exe dimdim <host> <port> <account> <password>
+//   mono Example.exe dimdim <host> <port> <account> <password> [group]
 using System;
 using System.IO;
 using DordeTo;
@@ -16,9 +16,9 @@ class Program
         }
         if (args.Length >= 5 && args[0] == "dimdim")
         {
-            return RunDimDim(args[1], int.Parse(args[2]), args[3], args[4]);
+            return RunDimDim(args[1], int.Parse(args[2]), args[3], args[4], args.Length > 5 ? args[5] : null);
         }
-        Console.Error.WriteLine("usage: Example.exe teaming <url> <user> <password> <file> | dimdim <host> <port> <account> <password>");
+        Console.Error.WriteLine("usage: Example.exe teaming <url> <user> <password> <file> | dimdim <host> <port> <account> <password> [group]");
         return 2;
     }
 
@@ -75,16 +75,22 @@ class Program
         return 0;
     }
 
-    static int RunDimDim(string host, int port, string account, string password)
+    static int RunDimDim(string host, int port, string account, string password, string group)
     {
         DimDim dimdim = new DimDim(host, port);
-        uint ret = dimdim.Login(account, password, null);
+        uint ret = dimdim.Login(account, password, group);
         Console.WriteLine("Login {0}: {1}", dimdim.Url, ret);
         if (ret != DimDim.SUCCESS)
         {
             return 1;
         }
         string rooms = dimdim.GetRoomList();
+        if (rooms == null)
+        {
+            Console.WriteLine("Rooms: none");
+            dimdim.Logout();
+            return 0;
+        }
         Console.WriteLine("Rooms: {0}", rooms);
         string room = rooms.Split(',')[0];
         IMeetingInfo defaults = dimdim.GetMeetingDefaults(room);

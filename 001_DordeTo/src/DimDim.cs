@@ -99,8 +99,8 @@ namespace DordeTo
 			m_Port = port;
 			m_AuthToken = "";
 			m_EnterpriseName = "";
-			// Login sends this same group name when the caller passes null or empty, but a
-			// successful login never overwrites this field, so later requests always send "all".
+			// Login sends this same group name when the caller passes null or empty, and a
+			// successful login replaces it with the group it signed in with.
 			m_Group = "all";
 			m_Account = "";
 			m_Password = "";
@@ -371,11 +371,12 @@ namespace DordeTo
 			if (response != null)
 			{
 				// A reply without an auth token or enterprise name is counted as a credentials
-				// failure, and the stored account and password are left unchanged.
+				// failure, and the stored group, account and password are left unchanged.
 				try 
 				{
 					m_AuthToken = response["response"]["authToken"].ToString();
 					m_EnterpriseName = response["response"]["authParams"]["enterpriseName"].ToString();
+					m_Group = group;
 					m_Account = user;
 					m_Password = pass;
 				}

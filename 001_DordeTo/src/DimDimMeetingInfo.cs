@@ -23,9 +23,9 @@ namespace DordeTo
 
             public int Count { get { return m_Attendees.Count; } }
             /// <summary>
-            /// Joined with commas for the outgoing request, e.g. "a@x,b@y".
+            /// Joined with semicolons for the outgoing request, e.g. "a@x;b@y".
             /// </summary>
-            public string Value { get { return String.Join(",", m_Attendees.ToArray()); } }
+            public string Value { get { return String.Join(";", m_Attendees.ToArray()); } }
 
             public DimDimAttendees()
             {
@@ -370,8 +370,7 @@ namespace DordeTo
                 }
             }
 
-            // Attendees go out comma-separated, but FromJson splits them on ';', so a list of two
-            // or more does not come back as the same entries.
+            // Attendees go out semicolon-separated, as FromJson splits them.
             if (options.Attendees.Count > 0)
                 jsonOptions["attendees"] = options.Attendees.Value;
 

@@ -1,4 +1,5 @@
 using System;
+using System.Linq;
 using DordeTo;
 using Xunit;
 
@@ -56,6 +57,13 @@ public class DimDimTests
         Assert.EndsWith("displayName=Guest%20One", guest.JoinUrl);
         Assert.Equal(host.AttendeePassCode, guest.AttendeePassCode);
         Assert.Equal(host.ModeratorPassCode, guest.ModeratorPassCode);
+
+        // An account in another group: later requests carry the group it signed in with.
+        DimDim sales = new DimDim("localhost", Port);
+        Assert.Equal(DimDim.SUCCESS, sales.Login("dave", "pitch456", "sales"));
+        Assert.Equal("sales", sales.Group);
+        sales.Start("pitch");
+        Assert.Contains("meeting=", sales.Join(sales.Group, "dave", "pitch", "Guest Two").JoinUrl);
     }
 
     [Fact]
@@ -70,12 +78,13 @@ public class DimDimTests
         options.MeetingLenMinutes = 45;
         options.Recurrance = MeetingRecurrance.Monthly;
         options.Attendees.Add("dan@example.com");
+        options.Attendees.Add("eve@example.com");
 
         IMeetingInfo scheduled = dimdim.ScheduleMeeting(options);
         Assert.False(string.IsNullOrEmpty(scheduled.ScheduleId));
         Assert.Equal(options.Start, scheduled.Start);
         Assert.Equal(MeetingRecurrance.Monthly, scheduled.Recurrance);
-        Assert.Equal("dan@example.com", Assert.Single(scheduled.Attendees.Value.Split(',')));
+        Assert.Equal(new[] { "dan@example.com", "eve@example.com" }, scheduled.Attendees.Cast<string>());
 
         scheduled.Agenda = "Budget";
         scheduled.Start = new DateTime(2027, 3, 4, 9, 0, 0);
@@ -83,6 +92,7 @@ public class DimDimTests
         IMeetingInfo read = dimdim.GetMeeting("default", scheduled.ScheduleId);
         Assert.Equal("Budget", read.Agenda);
         Assert.Equal(9, read.Start.Hour);
+        Assert.Equal(2, read.Attendees.Count);
         Assert.Equal(scheduled.ScheduleId, dimdim.StartMeeting("default", scheduled.ScheduleId).ScheduleId);
         Assert.NotNull(dimdim.Join("all", "carol", "default", "Dan").JoinUrl);
 
