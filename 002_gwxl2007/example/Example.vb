@@ -1,5 +1,6 @@
 ' Plays Excel's part for the add-in: loads it as Excel would, then reads one command a line standing
-' for the user's clicks and keys, and prints the open workbooks after each.
+' for the user's clicks and keys, and prints the open workbooks after each, with Excel's own dialogs
+' shown since the last command.
 '   click <control id>   a ribbon control, e.g. FileOpen, FileSave, FileSaveAsExcelXlsb, FileClose
 '   key <key>            a hot key, e.g. ^o or %{F4}
 '   new                  a new workbook
@@ -8,6 +9,8 @@
 Imports Microsoft.Office.Interop
 
 Module Example
+
+    Private m_DialogsPrinted As Integer = 0
 
     Function Main() As Integer
         Dim app As New Excel.Application()
@@ -49,6 +52,10 @@ Module Example
     End Function
 
     Sub Print(ByVal app As Excel.Application)
+        If app.ShownDialogs.Count > m_DialogsPrinted Then
+            Console.WriteLine("Excel's own dialog(s): {0}", String.Join(" ", app.ShownDialogs.Skip(m_DialogsPrinted)))
+            m_DialogsPrinted = app.ShownDialogs.Count
+        End If
         If app.HasQuit Then
             Console.WriteLine("Excel has quit")
             Return

@@ -46,6 +46,10 @@ Module SaveAs_Macro
                             Wb.SaveAs(DocLocation, FileFormat)
                         End If
                         SetDocumentId(Wb, NewDocId)
+                        ' The document the workbook was, if any, is closed in the store.
+                        If StoredId <> "" Then
+                            ret = GWCloseDoc(StrToByteArray(StoredId), 0, 0)
+                        End If
                         Dim DocInfoStrA(255) As Byte
                         ret = GWGetDocInfo(StrToByteArray(NewDocId), GW_TITLETEXT, DocInfoStrA, 255)
                         DocInfoStr = ByteToStrArray(DocInfoStrA)

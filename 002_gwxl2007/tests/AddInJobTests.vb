@@ -60,6 +60,7 @@ Public Class AddInJobTests
     <Fact>
     Public Sub SaveStoresANewVersionOrANewDocument()
         Dim host As AddInHost = BudgetOpened()
+        host.AddDocument(2, "Plan")
         host.App.EditCell("B2", "7")
         Assert.True(GetIsDirty(AddInHost.Id(1)))
         host.App.ClickControl("FileSave")
@@ -73,6 +74,15 @@ Public Class AddInJobTests
         Assert.NotEqual("", fresh)
         Assert.Equal(host.Store, host.App.ActiveWorkbook.Path)
         Assert.EndsWith(": Fresh (version 0)", host.App.ActiveWorkbook.Windows(1).Caption)
+
+        ' A document opened to view is filed as a new document and is not left in use.
+        Environment.SetEnvironmentVariable("GW_SELECT", "2 view")
+        host.App.ClickControl("FileOpen")
+        host.App.ClickControl("FileSave")
+        Assert.EndsWith(": Fresh (version 0)", host.App.ActiveWorkbook.Windows(1).Caption)
+        Environment.SetEnvironmentVariable("GW_SELECT", "2")
+        host.App.ClickControl("FileOpen")
+        Assert.Equal(AddInHost.Id(2), GetDocumentId(host.App.ActiveWorkbook))
     End Sub
 
     <Fact>

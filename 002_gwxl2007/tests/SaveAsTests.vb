@@ -22,6 +22,9 @@ Public Class SaveAsTests
         Assert.Equal({"2.xlsx", "3.xlsm", "4.xlsb", "5.xls"}, files.ToArray())
         Assert.Equal(56, host.App.ActiveWorkbook.FileFormat)
         Assert.Contains("A1" & vbTab & "1", File.ReadAllText(Path.Combine(host.Store, "5.xls")))
+        ' The document the first Save As replaced is no longer in use, so it opens again.
+        host.App.ClickControl("FileOpen")
+        Assert.Equal(AddInHost.Id(1), GetDocumentId(host.App.ActiveWorkbook))
 
         host.App.Workbooks.Add()
         host.App.ClickControl("FileSaveAsExcelXlsb")

@@ -1,7 +1,8 @@
 /* Stand-in for the GroupWise client's document store library (GWODM132.DLL). Documents live in the
    folder that GW_STORE names: <n>.info holds a document's title, extension and version, <n><ext> its
-   file, <n>.lock is there while it is open and <n>.v<k><ext> keeps each saved version. What the
-   client's dialogs would ask the user comes from settings standing in for the user's answers:
+   file, <n>.lock is there while it is open to modify and <n>.v<k><ext> keeps each saved version.
+   What the client's dialogs would ask the user comes from settings standing in for the user's
+   answers:
      GW_SELECT        the document the open dialog picks: "<n>", "<n> view", or "appselect"
      GW_SAVEAS_TITLE  the title the save-as dialog gives a new document, or "appselect"
      GW_PENDING_DOC   the document the client asks excel.exe to open at start
@@ -134,7 +135,8 @@ int GWSelectDoc2(unsigned char *docId, unsigned char *flags)
     return GW_OK;
 }
 
-/* The document's local file, made empty for a new document, locked until GWCloseDoc. */
+/* The document's local file, made empty for a new document. In modify mode it is locked until
+   GWCloseDoc; in view mode it is read-only and not locked. */
 int GWOpenDoc(unsigned int flags, const unsigned char *docId, unsigned char *docLocation)
 {
     char path[1024];
@@ -144,10 +146,12 @@ int GWOpenDoc(unsigned int flags, const unsigned char *docId, unsigned char *doc
         return GW_E_DOCID;
     }
     doc_path(path, &doc, ".lock");
-    if (access(path, F_OK) == 0) {
-        return GW_E_INUSE;
+    if (!(flags & GW_VIEWMODE)) {
+        if (access(path, F_OK) == 0) {
+            return GW_E_INUSE;
+        }
+        fclose(fopen(path, "w"));
     }
-    fclose(fopen(path, "w"));
     doc_path(path, &doc, doc.ext);
     if (access(path, F_OK) != 0 && (file = fopen(path, "w")) != NULL) {
         fclose(file);
