@@ -497,10 +497,8 @@ namespace DordeTo
                 if (!list.Contains("time") && list.Contains("startDate") && list.Contains("startHour") &&
                      list.Contains("startMinute") && list.Contains("timeAMPM"))
                 {
-                    // DateTime.Parse uses the current culture, while ToJson writes the date with
-                    // the invariant culture, so a round trip can fail to parse or read the month
-                    // and day differently on some locales.
-                    DateTime date = DateTime.Parse(data["startDate"].ToString());
+                    // Read with the invariant culture that ToJson writes the date in.
+                    DateTime date = DateTime.Parse(data["startDate"].ToString(), CultureInfo.InvariantCulture);
 
                     int hh = ( (int) data["startHour"] );
                     int mm = ( (int) data["startMinute"] );
@@ -518,7 +516,7 @@ namespace DordeTo
 
                 if (list.Contains("endDate"))
                 {
-                    DateTime date = DateTime.Parse(data["endDate"].ToString());
+                    DateTime date = DateTime.Parse(data["endDate"].ToString(), CultureInfo.InvariantCulture);
                     // The end date is pinned to 23:59 so the whole last day counts inside the
                     // recurrence.
                     info.EndRecurrence = new DateTime(date.Year, date.Month, date.Day, 23, 59, 0);

@@ -2,6 +2,7 @@ using System;
 using System.Collections;
 using System.Xml;
 using System.IO;
+using System.Web.Services.Protocols;
 using DordeTo.TeamingServiceV1;
 
 namespace DordeTo
@@ -99,6 +100,7 @@ namespace DordeTo
 			}
 			catch (Exception ex)
 			{
+				throw ex;
 			}
 
 			// Find the ID of the template that was requested by title
@@ -137,7 +139,7 @@ namespace DordeTo
 				}
 				catch (Exception e)
 				{
-					
+					throw e;
 				}
 			}
 
@@ -151,7 +153,8 @@ namespace DordeTo
 				return newFolder;
 			}
 
-			// Returns null for every failure path. The service exceptions above are swallowed.
+			// Returns null when no library template was found; the service's exceptions are
+			// passed on.
 			return null;
 		}
 		// Add a mime encoded entry to this Folder
@@ -202,6 +205,10 @@ namespace DordeTo
 					e.definitionId = db.id;
 				}
 
+				// Read the requested file before the entry is made, so a file that can't be read
+				// leaves no empty entry behind.
+				byte[] fileBits = File.ReadAllBytes(path);
+
 				// Create the folder entry to hold the file
 				rslt = m_Teaming.Service.folder_addEntry("", e, "");
 
@@ -209,8 +216,6 @@ namespace DordeTo
 				// also returns zero.
 				if (rslt != 0)
 				{
-					// Read the requested file
-					byte[] fileBits = File.ReadAllBytes(path);
 					if (fileBits != null)
 					{
 						// Upload the file to the new entry
@@ -257,11 +262,10 @@ namespace DordeTo
 			// See if we can find this file name
 			try
 			{
-				// A lookup that throws counts as "not found". This means a service error can let
-				// an existing name be reused.
+				// A fault from the service counts as "not found"; any other error is passed on.
 				existing = m_Teaming.Service.folder_getEntryByFileName("", Id, name, false, false);
 			}
-			catch (Exception ex)
+			catch (SoapException ex)
 			{
 			}
 
@@ -288,7 +292,7 @@ namespace DordeTo
 				{
 					existing = m_Teaming.Service.folder_getEntryByFileName("", Id, nextName, false, false);
 				}
-				catch (Exception ex)
+				catch (SoapException ex)
 				{
 				}
 

@@ -1312,7 +1312,7 @@ namespace DordeTo
             string context = "default";
             string proxypath = "reverse";
             object[] oParms = new object[]{ context, authUri.ToString(),
-            				 proxypath, UserName, Password}; 
+            				 proxypath, HttpUtility.UrlEncode(UserName), HttpUtility.UrlEncode(Password)}; 
             string s = String.Format(form, oParms);
             
             byte[] bytes = System.Text.Encoding.ASCII.GetBytes(s);
@@ -1422,7 +1422,7 @@ namespace DordeTo
             webRequest.ContentType = "application/x-www-form-urlencoded" ;
             webRequest.Method = "POST" ;
             string form = "j_username={0}&j_password={1}&okBtn=OK";
-            object[] oParms = new object[]{UserName, Password}; 
+            object[] oParms = new object[]{HttpUtility.UrlEncode(UserName), HttpUtility.UrlEncode(Password)}; 
             string s = string.Format(form, oParms);
             
 			

@@ -22,6 +22,7 @@ namespace DordeTo
             }
             catch (Exception)
             {
+            	throw;
             }
             
             if (templates != null)
@@ -59,6 +60,7 @@ namespace DordeTo
 		        }
 		        catch (Exception)
 		        {
+		        	throw;
 		        }
 		    }
 		    IFolder newFolder = null;

@@ -318,7 +318,7 @@ namespace DordeTo
 			{ 
 				int tot = 0;
 				// try to read the total attribute?
-				if ( !int.TryParse( m_Results.GetAttribute("total"), out tot ) )
+				if ( m_Results == null || !int.TryParse( m_Results.GetAttribute("total"), out tot ) )
 				{
 					// use the count of the entries
 					tot = Count;
@@ -344,7 +344,8 @@ namespace DordeTo
 			get 
 			{ 
 				int val = 0;
-				int.TryParse( m_Results.GetAttribute("first"), out val );
+				if ( m_Results != null )
+					int.TryParse( m_Results.GetAttribute("first"), out val );
 				return val;
 			}
 		}

@@ -1,5 +1,6 @@
 using System;
 using System.Collections;
+using System.Globalization;
 using DordeTo;
 using LitJson;
 using Xunit;
@@ -62,6 +63,21 @@ public class DimDimMeetingInfoTests
             "{\"startDate\":\"2021-07-09\",\"startHour\":12,\"startMinute\":0,\"timeAMPM\":\"PM\",\"meetingRecurrance\":\"MON_DATE\"}"));
         Assert.Equal(12, noon.Start.Hour);
         Assert.Equal(MeetingRecurrance.Monthly, noon.Recurrance);
+
+        // ToJson's invariant dates, read where the process runs under a culture with another calendar.
+        CultureInfo culture = CultureInfo.CurrentCulture;
+        CultureInfo.CurrentCulture = new CultureInfo("th-TH");
+        try
+        {
+            IMeetingInfo thai = DimDimMeetingInfo.FromJson(JsonMapper.ToObject(
+                "{\"startDate\":\"March 4, 2021\",\"startHour\":9,\"startMinute\":0,\"timeAMPM\":\"AM\",\"endDate\":\"May 6, 2021\"}"));
+            Assert.Equal(new DateTime(2021, 3, 4, 9, 0, 0), thai.Start);
+            Assert.Equal(new DateTime(2021, 5, 6, 23, 59, 0), thai.EndRecurrence);
+        }
+        finally
+        {
+            CultureInfo.CurrentCulture = culture;
+        }
     }
 
     [Fact]

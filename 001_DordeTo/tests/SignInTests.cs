@@ -40,6 +40,8 @@ public class SignInTests
         Assert.Equal(1, teaming.RootEntry.Id);
 
         Assert.Equal(Teaming.ERROR_CREDENTIALS, new Teaming().Init(Setting(front), "ann", "wrong"));
+        // Form-special characters reach the front as they were typed.
+        Assert.Equal(Teaming.SUCCESS, new Teaming().Init(Setting(front), "bob", "hunter2&more+1%"));
     }
 
     [Fact]
@@ -56,6 +58,10 @@ public class SignInTests
         Teaming wrong = new Teaming();
         Assert.Equal(Teaming.ERROR_CREDENTIALS, wrong.Init(Setting("TEAMING_URL"), "ann", "wrong"));
         Assert.Equal(Teaming.ERROR_CREDENTIALS, wrong.DoWebsiteAuth());
+
+        Teaming bob = new Teaming();
+        Assert.Equal(Teaming.SUCCESS, bob.Init(Setting("TEAMING_URL"), "bob", "hunter2&more+1%"));
+        Assert.Equal(Teaming.SUCCESS, bob.DoWebsiteAuth());
     }
 
     [Fact]
