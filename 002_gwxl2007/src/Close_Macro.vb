@@ -31,8 +31,8 @@ Module Close_Macro
     'CloseFunction - Called by CloseMacro and EventClass.EventClass_WorkbookBeforeClose
     '   parameters: pass thru of ByVal bFromEvent; Wb 
     Public Function CloseFunction(ByVal bFromEvent As Boolean, ByVal bIsDirty As Boolean, ByVal Wb As Excel.Workbook) As Boolean
-        ' Returns True only when the user picks Cancel, so the caller can stop the close; every
-        ' other path, including an exception, returns False.
+        ' Returns True when the user picks Cancel or an exception stops it, so the caller can stop
+        ' the close; every other path returns False.
         Try
 
             If IntState = "ON" Then
@@ -151,6 +151,7 @@ Module Close_Macro
             CloseFunction = False
         Catch ex As Exception
             MessageBox.Show("CloseFunction fails with exception code: " + ex.Message)
+            CloseFunction = True
         End Try
     End Function
     

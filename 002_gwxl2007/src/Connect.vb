@@ -195,9 +195,11 @@ Public Class Connect
             'Call the Open macro to reset the Options and AutoOpen
             OpenMacro()
             UIRibbonEvent = False
+            System.Threading.Thread.CurrentThread.CurrentCulture = CultureInfo_Backup
             Return True
         Else
             'If integration is not turned ON then do nothing.
+            System.Threading.Thread.CurrentThread.CurrentCulture = CultureInfo_Backup
             Return False
         End If
     End Function
@@ -208,9 +210,11 @@ Public Class Connect
         If IntState = "ON" Then
             UIRibbonEvent = True
             ExitMacro()
+            System.Threading.Thread.CurrentThread.CurrentCulture = CultureInfo_Backup
             Return True
         Else
             'If integration is not turned ON then do nothing.
+            System.Threading.Thread.CurrentThread.CurrentCulture = CultureInfo_Backup
             Return False
         End If
     End Function

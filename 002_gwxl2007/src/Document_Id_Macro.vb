@@ -30,6 +30,7 @@ Module Document_Id_Macro
             If InStr(TheDocId, "::ODMA\GRPWISE") <= 0 Then TheDocId = ""
         Catch ex As Exception
             MessageBox.Show("GetDocumentId fails with exception code: " + ex.Message)
+            TheDocId = ""
         End Try
         GetDocumentId = TheDocId
     End Function

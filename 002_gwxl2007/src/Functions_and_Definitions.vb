@@ -74,7 +74,7 @@ Module Functions_and_Definitions
     Public Declare Function GetFocus Lib "user32.dll" () As Integer
     Public Declare Function GetSystemMenu Lib "user32.dll" (ByVal hWnd As Integer, ByVal SecondVar As Integer) As Integer
     Public Declare Function RemoveMenu Lib "user32.dll" (ByVal hMenu As Integer, ByVal Item As Integer, ByVal Flag As Integer) As Integer
-    Public Declare Function GetPrivateProfileStringA Lib "kernel32.dll" (ByVal AppName() As Byte, ByVal KeyName() As Byte, ByVal DefaultEntry() As Byte, ByVal ReturnedString() As Byte, ByVal BufferSize As UInt32, ByVal FileName() As Byte) As Int64
+    Public Declare Function GetPrivateProfileStringA Lib "kernel32.dll" (ByVal AppName() As Byte, ByVal KeyName() As Byte, ByVal DefaultEntry() As Byte, ByVal ReturnedString() As Byte, ByVal BufferSize As UInt32, ByVal FileName() As Byte) As UInt32
     Public Declare Function GetSystemDirectoryA Lib "kernel32.dll" (ByVal DirectoryBuffer() As Byte, ByVal BufferSize As Integer) As Integer
 
     Public SaveStr As String

@@ -53,7 +53,7 @@ Module Open_Macro
                             If ret = GW_OK Then
                                 ExcelAppObj.ActiveWorkbook.Windows(1).Caption = DocInfoStr
                                 'Set IsDirty to False
-                                SetIsDirty(GetDocumentId(ExcelAppObj.ActiveWorkbook), False)
+                                SetIsDirty(DocId, False)
                             End If
                             ' This runs even when the title lookup failed, so the ID is still
                             ' recorded.

@@ -22,13 +22,15 @@ Module [Save_Macro]
                         Dim DocIdsave As String = GetDocumentId(ExcelAppObj.ActiveWorkbook)
                         ExcelAppObj.ActiveWorkbook.Save()
 
-                        SetIsDirty(DocIdsave, False)
                         ' An empty ID means the workbook has no document in the system, so it is
                         ' saved locally only.
                         If DocIdsave <> "" Then
-                            GWSaveDoc(StrToByteArray(DocIdsave), NewDocID)
-                            ' The workbook's ID becomes whatever GWSaveDoc wrote into NewDocID.
-                            SetDocumentId(ExcelAppObj.ActiveWorkbook, ByteToStrArray(NewDocID))
+                            ' The workbook's ID becomes whatever GWSaveDoc wrote into NewDocID; a
+                            ' refused save leaves the ID and the dirty flag as they were.
+                            If GWSaveDoc(StrToByteArray(DocIdsave), NewDocID) = GW_OK Then
+                                SetIsDirty(DocIdsave, False)
+                                SetDocumentId(ExcelAppObj.ActiveWorkbook, ByteToStrArray(NewDocID))
+                            End If
                         End If
                     End If
                 End If

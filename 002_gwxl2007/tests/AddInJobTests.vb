@@ -55,6 +55,17 @@ Public Class AddInJobTests
         Environment.SetEnvironmentVariable("GW_SELECT", "appselect")
         host.App.ClickControl("FileOpen")
         Assert.Equal({Excel.XlBuiltInDialog.xlDialogOpen}, host.App.ShownDialogs.ToArray())
+
+        ' A stored file that doesn't carry its id opens clean, though its changes were once dropped.
+        host.AddDocument(3, "Notes")
+        File.WriteAllText(Path.Combine(host.Store, "3.xlsx"), "Reports" & vbLf)
+        Environment.SetEnvironmentVariable("GW_SELECT", "3")
+        host.App.ClickControl("FileOpen")
+        host.App.EditCell("A1", "x")
+        host.Answer("No")
+        host.App.ClickControl("FileClose")
+        host.App.ClickControl("FileOpen")
+        Assert.False(GetIsDirty(AddInHost.Id(3)))
     End Sub
 
     <Fact>
@@ -83,6 +94,13 @@ Public Class AddInJobTests
         Environment.SetEnvironmentVariable("GW_SELECT", "2")
         host.App.ClickControl("FileOpen")
         Assert.Equal(AddInHost.Id(2), GetDocumentId(host.App.ActiveWorkbook))
+
+        ' A save the store refuses keeps the workbook's id and its unsaved mark.
+        host.App.EditCell("A1", "5")
+        File.Delete(Path.Combine(host.Store, "2.info"))
+        host.App.ClickControl("FileSave")
+        Assert.Equal(AddInHost.Id(2), GetDocumentId(host.App.ActiveWorkbook))
+        Assert.True(GetIsDirty(AddInHost.Id(2)))
     End Sub
 
     <Fact>
@@ -105,6 +123,15 @@ Public Class AddInJobTests
         host.App.ClickControl("FileClose")
         Assert.Equal(0, host.App.Workbooks.Count)
         Assert.Contains("C3" & vbTab & "y", File.ReadAllText(Path.Combine(host.Store, "1.xlsx")))
+
+        ' A save that fails keeps the workbook open with its changes.
+        host.App.ClickControl("FileOpen")
+        host.App.EditCell("C3", "z")
+        Directory.Delete(host.Store, True)
+        host.Answer("Yes", "OK")
+        host.App.ClickControl("FileClose")
+        Assert.Equal(1, host.App.Workbooks.Count)
+        Assert.Equal("z", host.App.ActiveWorkbook.Cells("C3"))
     End Sub
 
     <Fact>
@@ -137,6 +164,10 @@ Public Class AddInJobTests
         host.App.ActiveWorkbook.Close()
         Assert.Equal(0, host.App.Workbooks.Count)
         Assert.False(File.Exists(Path.Combine(host.Store, "1.lock")))
+
+        ' With no workbook to read, no id is found, not the one read last.
+        host.Answer("OK")
+        Assert.Equal("", GetDocumentId(Nothing))
     End Sub
 
     <Fact>

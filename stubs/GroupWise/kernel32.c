@@ -48,7 +48,7 @@ static char *trim(char *text)
 
 /* Copies the value of key in section, or the default, into returned: at most size - 1 characters
    and a terminating zero. Returns the number of characters copied. */
-long long GetPrivateProfileStringA(const unsigned char *appName, const unsigned char *keyName,
+unsigned int GetPrivateProfileStringA(const unsigned char *appName, const unsigned char *keyName,
     const unsigned char *defaultEntry, unsigned char *returned, unsigned int size, const unsigned char *fileName)
 {
     char *section = arg_string(appName, 0), *key = arg_string(keyName, 0);
@@ -87,5 +87,5 @@ long long GetPrivateProfileStringA(const unsigned char *appName, const unsigned 
     free(key);
     free(value);
     free(file);
-    return (long long)count;
+    return (unsigned int)count;
 }
