@@ -88,7 +88,7 @@ namespace DordeTo
 				// a full URL is reduced to its host part.
 				hostUri = new Uri(host);
 				if (hostUri != null)
-					m_Host = hostUri.Host.ToString();
+					m_Host = hostUri.Host;
 			}
 			catch (UriFormatException)
 			{
@@ -171,44 +171,44 @@ namespace DordeTo
 		{
 			Uri uri;
 			UriBuilder uriBuilder;
-			HttpWebRequest p;
-			Stream s;
-			string q;
+			HttpWebRequest request;
+			Stream requestStream;
+			string form;
 			byte[] payload;
 			StreamReader sr;
-			JsonData prpcResponse;
+			JsonData rpcResponse;
 			HttpWebResponse response;
 			
 			// Every call resets the code first, so Login's return value and the error state only
 			// describe the most recent request.
 			m_RpcErrCode = SUCCESS;
-			prpcResponse = null;
+			rpcResponse = null;
 			
 			//
 			// Construct the URL manually using an UriBuilder.
 			//
 			uriBuilder = new UriBuilder(URI_SCHEME, m_Host, m_Port);
 			uriBuilder.Path = path;
-			p = (HttpWebRequest) WebRequest.Create(uriBuilder.Uri);
-			p.ContentType = "application/x-www-form-urlencoded";
-			p.Method = "POST";
+			request = (HttpWebRequest) WebRequest.Create(uriBuilder.Uri);
+			request.ContentType = "application/x-www-form-urlencoded";
+			request.Method = "POST";
 			// Before Login succeeds the token is empty and no auth header is sent, which is what
 			// the login request itself needs.
 			if (m_AuthToken.Length > 0)
-				p.Headers.Add("X-Dimdim-Auth-Token", m_AuthToken);
+				request.Headers.Add("X-Dimdim-Auth-Token", m_AuthToken);
 			// The whole JSON body travels as one form field named "request"; escaping keeps it
 			// plain ASCII, so counting ASCII bytes gives the right ContentLength.
-			q = "request=" + Uri.EscapeDataString(input.ToJson());
-			payload = Encoding.ASCII.GetBytes(q);
-			p.ContentLength = payload.Length;
-			s = null;
+			form = "request=" + Uri.EscapeDataString(input.ToJson());
+			payload = Encoding.ASCII.GetBytes(form);
+			request.ContentLength = payload.Length;
+			requestStream = null;
 			try
 			{
-				s = p.GetRequestStream();
-				if (s != null)
+				requestStream = request.GetRequestStream();
+				if (requestStream != null)
 				{
-					s.Write(payload, 0, payload.Length);
-					s.Close();
+					requestStream.Write(payload, 0, payload.Length);
+					requestStream.Close();
 				}
 			}
 			catch (Exception ex)
@@ -227,11 +227,11 @@ namespace DordeTo
 			{
 				try
 				{
-					response = (HttpWebResponse) p.GetResponse();
+					response = (HttpWebResponse) request.GetResponse();
 					if (response != null)
 					{
 						sr = new StreamReader(response.GetResponseStream());
-						prpcResponse = JsonMapper.ToObject(sr);
+						rpcResponse = JsonMapper.ToObject(sr);
 						response.Close();
 					}
 				}
@@ -248,13 +248,13 @@ namespace DordeTo
 			// DimDimException carrying its reason and message.
 			if (throwExceptionOnError)
 			{
-				if (prpcResponse == null)
+				if (rpcResponse == null)
 					throw new Exception("");
-				if (!((bool) prpcResponse["result"]))
-					throw new DimDimException(prpcResponse["reason"].ToString(), prpcResponse["message"].ToString());
+				if (!((bool) rpcResponse["result"]))
+					throw new DimDimException(rpcResponse["reason"].ToString(), rpcResponse["message"].ToString());
 			}
 			
-			return prpcResponse;
+			return rpcResponse;
 		}
 		
 		// Converts a network exception into an error code

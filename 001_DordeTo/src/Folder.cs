@@ -76,7 +76,7 @@ namespace DordeTo
 			e.description = new Description();
 			e.description.format = 0;
 			e.description.text = msg;
-			e.parentBinderId = (long)Id;
+			e.parentBinderId = Id;
 
 			try
 			{
@@ -192,7 +192,7 @@ namespace DordeTo
 					name = System.IO.Path.GetFileName(path);
 				}
 				e.title = name;
-				e.parentBinderId = (long)Id;
+				e.parentBinderId = Id;
 
 				//
 				// File entries must have the _libraryEntry definitionId

@@ -101,7 +101,7 @@ namespace DordeTo
 
 		protected WebService m_TeamingProxy;
         protected CookieContainer m_Cookies;
-        protected Dictionary<string, DordeTo.TeamingServiceV1.DefinitionBrief> m_DefsByName;
+        protected Dictionary<string, TeamingServiceV1.DefinitionBrief> m_DefsByName;
 		
 		/// <summary>
 		/// Construct a instance of a teaming object
@@ -139,7 +139,7 @@ namespace DordeTo
 			
 			if (!ok) 
 			{
-				ok = (Int32)(0) == _AuthServerCertificates(null, cert.GetRawCertData(), cert.GetRawCertData().Length, 1);
+				ok = 0 == _AuthServerCertificates(null, cert.GetRawCertData(), cert.GetRawCertData().Length, 1);
 			}
 			
 			return ok;
@@ -216,12 +216,12 @@ namespace DordeTo
 		protected XmlDocument GetWorkspaceTreeXml(long id, int depth)
 		{
 		    XmlDocument ret = null;
-		    string ts = null;
+		    string xml = null;
 		    
 		    Exception ex = null;
 		    try
 		    {
-				ts = m_TeamingProxy.search_getWorkspaceTreeAsXML(m_AccessToken, id, depth, "");
+				xml = m_TeamingProxy.search_getWorkspaceTreeAsXML(m_AccessToken, id, depth, "");
 			}            
             catch (Exception e)
             {        
@@ -236,7 +236,7 @@ namespace DordeTo
 		        uint iEx = ResolveException(ex);
 		        if (iEx == SUCCESS)
 		        {
-		            ts = m_TeamingProxy.search_getWorkspaceTreeAsXML(m_AccessToken, id, depth, "");
+		            xml = m_TeamingProxy.search_getWorkspaceTreeAsXML(m_AccessToken, id, depth, "");
 		        }
 		        else
 		        {
@@ -246,15 +246,15 @@ namespace DordeTo
 		    
             ret = new XmlDocument();
             
-            if (ts != null)
+            if (xml != null)
             {
-                ret.LoadXml(ts);
+                ret.LoadXml(xml);
 
                 //see what comes from this, it requires access to the top node
                 if (ret.SelectNodes("/root/child[@type='range']").Count > 0)
                 {
-                    ts = m_TeamingProxy.search_getWorkspaceTreeAsXML("", id, -1, "");
-                    ret.LoadXml(ts);
+                    xml = m_TeamingProxy.search_getWorkspaceTreeAsXML("", id, -1, "");
+                    ret.LoadXml(xml);
                     foreach (XmlElement root in ret.SelectNodes("/root/child"))
                     {
                         List<XmlElement> children = new List<XmlElement>();
@@ -331,7 +331,7 @@ namespace DordeTo
 				    }
 				    catch (Exception)
 				    {
-				        m_lRootBinderId = (long)1;
+				        m_lRootBinderId = 1;
 				    }
                 }
 		        return m_lRootBinderId;
@@ -839,7 +839,7 @@ namespace DordeTo
 	        {
 		        // The entry is fetched with an empty token and any error is ignored, so a failed
 		        // lookup just returns null.
-		        entry = m_TeamingProxy.folder_getEntry("", (long)idFolder,
+		        entry = m_TeamingProxy.folder_getEntry("", idFolder,
 		       		false, false);
 		    }
 		    catch (Exception)
@@ -875,7 +875,7 @@ namespace DordeTo
 	        {
 		        // Same lookup as GetFileEntryUrl; 0 is returned both for a missing attachment and
 		        // for a failed request.
-		        entry = m_TeamingProxy.folder_getEntry("", (long)idFolder,
+		        entry = m_TeamingProxy.folder_getEntry("", idFolder,
 		       		false, false);
 		    }
 		    catch (Exception)
@@ -900,7 +900,7 @@ namespace DordeTo
 			        }
 				}
 			}
-			return (ulong)0;
+			return 0;
 		}
 
 		/// <summary>
@@ -993,10 +993,9 @@ namespace DordeTo
 			
 		    UsernameToken token = null;
 
-            PasswordOption option = new PasswordOption();
             // The policy uses username over transport, so the password is sent in plain text
             // inside the token and depends on the HTTPS channel.
-            option = PasswordOption.SendPlainText;
+            PasswordOption option = PasswordOption.SendPlainText;
 
 			token = new UsernameToken(m_UserName, m_Password, option);
 
@@ -1150,7 +1149,7 @@ namespace DordeTo
 		    Exception exFirst = null;
 			// Binder 1 is probed first; a missing-binder fault means the site has another top
 			// workspace, so its id is fetched instead.
-			long nFirstCheck = (long)1;
+			long nFirstCheck = 1;
 		    
 		    //Ordinary check for user access
 		    try

@@ -82,7 +82,7 @@ namespace DordeTo
 				if (m_Brief is DordeTo.TeamingServiceV1.UserBrief)
 				{
 					DordeTo.TeamingServiceV1.UserBrief userBrief = (DordeTo.TeamingServiceV1.UserBrief) m_Brief;
-					permaLink = (string) userBrief.permaLink; 
+					permaLink = userBrief.permaLink; 
 				}
 
 				return permaLink;

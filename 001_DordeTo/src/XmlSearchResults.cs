@@ -141,7 +141,7 @@ namespace DordeTo
 					break;
 				case "file":
 					// this is a file
-					obj = new XmlSeachFile( ele );
+					obj = new XmlSearchFile( ele );
 					break;
 				default:
 					// create a generic search item.
@@ -234,9 +234,9 @@ namespace DordeTo
 		#endregion
 	}
 
-	public class XmlSeachFile : XmlSearchItem, ISearchFile
+	public class XmlSearchFile : XmlSearchItem, ISearchFile
 	{
-		internal XmlSeachFile( XmlElement ele )
+		internal XmlSearchFile( XmlElement ele )
 			: base( ele )
 		{
 		}

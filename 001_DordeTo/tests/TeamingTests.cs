@@ -115,7 +115,7 @@ public class TeamingTests
     {
         ISearchResults found = SignIn().Search("prices", 0, 10);
         Assert.Equal(1, found.Total);
-        XmlSeachFile file = Assert.IsType<XmlSeachFile>(found.Item(0));
+        XmlSearchFile file = Assert.IsType<XmlSearchFile>(found.Item(0));
         Assert.Equal("prices.txt", file.FileName);
         Assert.Equal("Price list", file.EntryTitle);
         Assert.Equal(new DateTime(2024, 1, 10, 9, 0, 0, DateTimeKind.Utc), file.Created.Date.ToUniversalTime());

@@ -28,7 +28,7 @@ public class XmlSearchResultsTests
         Assert.Equal(new DateTime(2020, 3, 4, 5, 6, 7), entry.Created.Date);
         Assert.Equal("Ann Lee", entry.Created.Name);
 
-        XmlSeachFile file = Assert.IsType<XmlSeachFile>(results.Item(1));
+        XmlSearchFile file = Assert.IsType<XmlSearchFile>(results.Item(1));
         Assert.Equal("f1", file.FileId);
         Assert.Equal("plan.txt", file.Title);
         Assert.Equal("Plans", file.EntryTitle);
