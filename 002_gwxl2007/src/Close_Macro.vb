@@ -24,7 +24,7 @@ Module Close_Macro
     Private MsgStr As String = Chr(0)
     Private style
     Private ret As Integer = 0
-    Private TotalWindows As Integer = 0
+    Private TotalDocsLeft As Integer = 0
     Private TotalDocs As Integer = 0
 
 
@@ -58,11 +58,11 @@ Module Close_Macro
                             Dim ByteDocInfoStr(255) As Byte
                             ' The buffer has 256 elements (0 to 255) and 255 is passed as its
                             ' size.
-                            ret = GWGetDocInfo(StrToByteArray(DocId), 2, ByteDocInfoStr, 255)
+                            ret = GWGetDocInfo(StrToByteArray(DocId), GW_NAME, ByteDocInfoStr, 255)
                             DocInfoStr = ByteToStrArray(ByteDocInfoStr)
                             ' If the lookup fails or returns nothing, the stored id itself is
                             ' shown in the prompt.
-                            If ret <> 0 Or DocInfoStr = "" Then
+                            If ret <> GW_OK Or DocInfoStr = "" Then
                                 DocInfoStr = DocId
                             End If
                             MsgStr = ClosePromptStr & DocInfoStr & "'?"
@@ -162,8 +162,8 @@ Module Close_Macro
             ' not cancelled means the active workbook is closed without saving.
             TotalDocs = ExcelAppObj.Workbooks.Count
             CancelDone = CloseFunction(False, False, ExcelAppObj.ActiveWorkbook)
-            TotalWindows = ExcelAppObj.Workbooks.Count
-            If CancelDone = False And TotalDocs = TotalWindows Then ExcelAppObj.ActiveWorkbook.Close(False)
+            TotalDocsLeft = ExcelAppObj.Workbooks.Count
+            If CancelDone = False And TotalDocs = TotalDocsLeft Then ExcelAppObj.ActiveWorkbook.Close(False)
         Catch ex As Exception
             MessageBox.Show("CloseMacro fails with exception code: " + ex.Message)
         End Try

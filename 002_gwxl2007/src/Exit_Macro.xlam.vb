@@ -1,6 +1,6 @@
 Imports Microsoft.Office.Interop
 
-Module [Exit_Macro]
+Module Exit_Macro
     Private Aborted As Boolean
     Private TotalDocs As Integer = 0
     Private bOldUIRibbonEvent As Boolean

@@ -20,12 +20,12 @@ Module Open_Macro
             If IntState = "ON" Then
                 ' Each buffer holds 256 bytes (indexes 0 to 255). The second one receives the open
                 ' mode as text.
-                Dim DocMedPathLenA(255) As Byte
-                Dim DocLocationA(255) As Byte
+                Dim DocIdA(255) As Byte
+                Dim FlagStrA(255) As Byte
                 'call GW_SELECT_DOC
-                ret = GWSelectDoc2(DocMedPathLenA, DocLocationA)
-                DocId = ByteToStrArray(DocMedPathLenA)
-                FlagStr = ByteToStrArray(DocLocationA)
+                ret = GWSelectDoc2(DocIdA, FlagStrA)
+                DocId = ByteToStrArray(DocIdA)
+                FlagStr = ByteToStrArray(FlagStrA)
                 Select Case ret
                     Case GW_OK 'operation completed successfully
                         ' Only these exact strings select a mode; anything else opens with no

@@ -20,7 +20,7 @@ Module SaveNewDoc_Macro
 
     ''' <summary>
     ''' Creates a document in the store for Wb, saves the workbook at the path the store returns
-    ''' and tags the workbook with the new id. A return of 6 from either store call falls back
+    ''' and tags the workbook with the new id. GW_E_APPSELECT from either store call falls back
     ''' to Excel's own Save As dialog; any other nonzero code ends without a message.
     ''' </summary>
     Public Sub SaveNewDoc(ByVal Wb As Microsoft.Office.Interop.Excel.Workbook)
@@ -33,27 +33,27 @@ Module SaveNewDoc_Macro
 
             End If
 
-            Dim PendingDocBuffer(255) As Byte
-            ret = GWNewDoc(PendingDocBuffer, CType(16, UInt32), StrToByteArray("MS Excel2007"))
+            Dim DocIdBuffer(255) As Byte
+            ret = GWNewDoc(DocIdBuffer, GW_SILENT, StrToByteArray("MS Excel2007"))
 
-            DocId = ByteToStrArray(PendingDocBuffer)
+            DocId = ByteToStrArray(DocIdBuffer)
 
-            If (ret = 0) Then
+            If (ret = GW_OK) Then
 
-                Dim pPath(255) As Byte
-                ret = GWSaveAs(StrToByteArray(DocId), pPath, StrToByteArray("MS Excel2007"))
+                Dim NewDocIdBuffer(255) As Byte
+                ret = GWSaveAs(StrToByteArray(DocId), NewDocIdBuffer, StrToByteArray("MS Excel2007"))
 
-                NewDocId = ByteToStrArray(pPath)
+                NewDocId = ByteToStrArray(NewDocIdBuffer)
 
                 Select Case ret
 
-                    Case 0
+                    Case GW_OK
 
                         Dim DocBuffer(255) As Byte
-                        ret = GWOpenDoc(1, StrToByteArray(NewDocId), DocBuffer)
+                        ret = GWOpenDoc(GW_MODIFYMODE, StrToByteArray(NewDocId), DocBuffer)
                         DocLocation = ByteToStrArray(DocBuffer)
 
-                        If ret <> 0 Then
+                        If ret <> GW_OK Then
 
                             Exit Sub
 
@@ -69,9 +69,9 @@ Module SaveNewDoc_Macro
                         ' through GetDocumentId.
                         SetDocumentId(Wb, NewDocId)
                         Dim DocInfoBuffer(255) As Byte
-                        ret = GWGetDocInfo(StrToByteArray(NewDocId), 4, DocInfoBuffer, 255)
+                        ret = GWGetDocInfo(StrToByteArray(NewDocId), GW_TITLETEXT, DocInfoBuffer, 255)
                         DocInfoStr = ByteToStrArray(DocInfoBuffer)
-                        If (ret = 0) Then
+                        If (ret = GW_OK) Then
 
                             Wb.Windows(1).Caption = DocInfoStr
 
@@ -85,7 +85,7 @@ Module SaveNewDoc_Macro
                         Exit Sub
 
 
-                    Case 6
+                    Case GW_E_APPSELECT
 
                         ' IsExcelDefaultSave is True only while Excel's dialog is open.
                         IsExcelDefaultSave = True
@@ -98,7 +98,7 @@ Module SaveNewDoc_Macro
                         Exit Sub
 
                 End Select
-            ElseIf ret = 6 Then
+            ElseIf ret = GW_E_APPSELECT Then
 
                 IsExcelDefaultSave = True
                 ExcelAppObj.Application.Dialogs(XlBuiltInDialog.xlDialogSaveAs).Show()

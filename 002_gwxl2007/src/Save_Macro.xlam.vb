@@ -1,6 +1,6 @@
 Imports Microsoft.Office.Interop
 
-Module [Save_Macro]
+Module Save_Macro
     Private DocIsReadOnly As Boolean = False
 
     Public Sub SaveMacro()

@@ -141,25 +141,23 @@ Module Startup_Macro
 
             DocId = ByteToStrArray(PendingDocBuffer)
 
-            If ret = 0 Then
-
-                Dim Disposition As UInt32 = 1
+            If ret = GW_OK Then
 
                 Dim DocBuffer(255) As Byte
-                ret = GWOpenDoc(Disposition, StrToByteArray(DocId), DocBuffer)
+                ret = GWOpenDoc(GW_MODIFYMODE, StrToByteArray(DocId), DocBuffer)
                 TheName = ByteToStrArray(DocBuffer)
 
-                If ret = 0 Then
+                If ret = GW_OK Then
 
                     ExcelAppObj.Workbooks.Open(TheName)
 
                     Dim DocInfoBuffer(255) As Byte
 
-                    ret = GWGetDocInfo(StrToByteArray(DocId), 4, DocInfoBuffer, 255)
+                    ret = GWGetDocInfo(StrToByteArray(DocId), GW_TITLETEXT, DocInfoBuffer, 255)
                     DocInfoStr = ByteToStrArray(DocInfoBuffer)
 
 
-                    If ret = 0 Then
+                    If ret = GW_OK Then
 
                         ' The caption changes only when the info call succeeds; otherwise Excel's
                         ' own title stays.
@@ -178,7 +176,7 @@ Module Startup_Macro
 
                 End If
 
-            ElseIf ret = 2 Then
+            ElseIf ret = GW_E_CANCEL Then
 
             End If
 
@@ -277,22 +275,22 @@ Module Startup_Macro
 
             Dim GroupWiseDir As String = ControlChars.NullChar
             Dim AppIntString As String = ControlChars.NullChar
-            Dim boolval As Boolean
+            Dim IntegrationOn As Boolean
             Dim OKToContinue As Boolean
 
             ' Starts OFF so every early exit leaves the integration switched off.
-            IntState = UCase("off")
+            IntState = "OFF"
 
-            boolval = False
+            IntegrationOn = False
 
             OKToContinue = False
 
-            boolval = IsIntegrationOn()
+            IntegrationOn = IsIntegrationOn()
 
 
             ' Needs Excel 12 or later; a version of "16.0" converts to 16. An unparsable version
             ' throws, and the state stays OFF.
-            If CInt(CStr(addInInstance.Application.Version)) >= 12 Then
+            If CInt(CStr(addInInstance.Application.Version)) >= EXCEL2007_VERSION Then
 
                 OKToContinue = True
             Else
@@ -302,8 +300,8 @@ Module Startup_Macro
 
             End If
 
-            If boolval = False Or OKToContinue = False Then
-                IntState = UCase("off")
+            If IntegrationOn = False Or OKToContinue = False Then
+                IntState = "OFF"
                 Exit Sub
 
             End If
@@ -338,23 +336,23 @@ Module Startup_Macro
 
                     If InStr(1, AppIntString, "ON") > 0 Then
 
-                        IntState = UCase("on")
+                        IntState = "ON"
 
                     Else
 
-                        IntState = UCase("off")
+                        IntState = "OFF"
 
                     End If
 
                 Else
                     MessageBox.Show("Groupwise integrations is not installed correctly, we recommend to reinstall Groupwise software to repair integration feature.")
-                    IntState = UCase("off")
+                    IntState = "OFF"
 
                 End If
 
             Else
                 MessageBox.Show("Groupwise Client is not installed correctly, we recommend to reinstall Groupwise software to repair Groupwise Integrations dependencies.")
-                IntState = UCase("off")
+                IntState = "OFF"
 
             End If
 
